@@ -1,0 +1,6 @@
+Public Class InsertUpateManager
+    Public Enum Mode
+        Insert
+        Update
+    End Enum
+End Class
