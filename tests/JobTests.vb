@@ -28,7 +28,7 @@ Public Class JobTests
         Using host As New PlugInHost()
             Dim p = host.PlugIn
             Assert.Equal("DalviDex - Raumzusatzdaten", p.panTop.Controls.OfType(Of ucHeader)().Single().Title)
-            Assert.Equal(16, host.Form.Icon.Width)
+            Assert.Equal(0, host.Form.Icon.ToBitmap().GetPixel(8, 8).A)
             Assert.Equal({"Ja", "Nein"}, p.cbBelegbar.Items.Cast(Of DataRowView)().Select(Function(r) r("displayname")))
             Assert.Equal({"10 kN", "20 kN", "5 kN"}, p.cbRadlastkategorie.Items.Cast(Of DataRowView)().Select(Function(r) r("displayname")))
             Assert.True(p.lblNotSelected.Visible)
