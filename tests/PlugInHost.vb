@@ -15,7 +15,8 @@ Public Class PlugInHost
     Implements IDisposable
 
     Public Shared ReadOnly Log As New log4net.Appender.MemoryAppender()
-    Private Shared ReadOnly ConnectionString As String
+    Private Shared ReadOnly Config As Configuration = ConfigurationManager.OpenExeConfiguration(GetType(Example.Host).Assembly.Location)
+    Private Shared ReadOnly ConnectionString As String = Config.ConnectionStrings.ConnectionStrings(ISHPlugIn.My.Settings.DataSource).ConnectionString
 
     Public ReadOnly Form As Form
     Public ReadOnly PlugIn As DalviDex
@@ -23,14 +24,12 @@ Public Class PlugInHost
 
     Shared Sub New()
         log4net.Config.BasicConfigurator.Configure(Log)
-        Dim config = ConfigurationManager.OpenExeConfiguration(GetType(Example.Host).Assembly.Location)
-        ConnectionString = config.ConnectionStrings.ConnectionStrings(ISHPlugIn.My.Settings.DataSource).ConnectionString
     End Sub
 
     ''' <summary>Starts the host; configure runs after the example's settings are loaded, before the plug-in loads.</summary>
     Public Sub New(Optional configure As Action = Nothing, Optional drawing As String = "drawing.xml")
         Query(File.ReadAllText(Path.Combine(RepoDir, "stubs", "sql", "sample.sql")))
-        Example.Host.LoadHost(ConfigurationManager.OpenExeConfiguration(GetType(Example.Host).Assembly.Location))
+        Example.Host.LoadHost(Config)
         XMLDoc.CurrentXMLDoc = New XMLDoc(Path.Combine(RepoDir, "stubs", "data", drawing))
         If configure IsNot Nothing Then configure()
         Log.Clear()
