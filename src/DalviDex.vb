@@ -275,7 +275,7 @@ Public Class DalviDex
             m_DataProvider.PublishData(table.Select())
 
             ' With no stored rows, the controls are reset so values from the previous selection do
-            ' not remain. Save stays enabled so a new row can be created.
+            ' not remain. With the write right, Save stays enabled so a new row can be created.
             If table.Rows.Count < 1 Then
                 'Kontrollen wieder zurücksetzen. Dann könnten alte Daten drin stehen.
                 Dim leer As String = ""
@@ -284,8 +284,8 @@ Public Class DalviDex
                 lblSicherheitswertigkeitkorrVal.Text = leer
 
                 editControls.ForEach(Sub(ctrl As Control) SetControlDefaultValue(ctrl))
-                cmdZuw.Enabled = True
-                cmdZuwLoe.Enabled = True
+                cmdZuw.Enabled = AllowWrite
+                cmdZuwLoe.Enabled = AllowWrite
                 Exit Sub
             Else
 
@@ -297,8 +297,8 @@ Public Class DalviDex
                 Next
                 UpdateAreaLabels()
 
-                cmdZuw.Enabled = True
-                cmdZuwLoe.Enabled = True
+                cmdZuw.Enabled = AllowWrite
+                cmdZuwLoe.Enabled = AllowWrite
             End If
             ' This is reached only when rows exist, because the empty case exits above.
             UpdateCombos(table)
@@ -380,7 +380,7 @@ Public Class DalviDex
     Public Sub SetControlDefaultValue(control As Control)
         Dim t = control.GetType()
         If t = GetType(ComboBox) Then
-            DirectCast(control, ComboBox).SelectedValue = DirectCast(control, ComboBox).Items(0)
+            DirectCast(control, ComboBox).SelectedIndex = If(DirectCast(control, ComboBox).Items.Count > 0, 0, -1)
         ElseIf t = GetType(NullableNumericUpDown) Then
             DirectCast(control, NullableNumericUpDown).Value = DBNull.Value
         ElseIf t = GetType(DateTimePicker) Then

@@ -24,12 +24,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub ARoomWithNoStoredRowShowsClearedControlsAndCanBeSaved()
+    Public Sub ARoomWithNoStoredRowShowsTheDefaultsAndCanBeSaved()
         Using host As New PlugInHost()
             Dim p = host.PlugIn
+            ' A lookup category with no entries.
+            p.cbRadlastkategorie.DataSource = CType(p.cbRadlastkategorie.DataSource, DataTable).Clone()
             host.SelectElements(JobTests.StoredRoom)
-            host.SelectElements(JobTests.NewRoom)
+            Assert.Empty(PlugInHost.Answering(Sub() host.SelectElements(JobTests.NewRoom), DialogResult.OK))
             Assert.True(p.panFL.Visible)
+            ' Each combo shows its first entry, the empty one none.
+            Assert.All(p.TableLayoutPanel1.Controls.OfType(Of ComboBox)().Where(Function(c) c.Items.Count > 0), Sub(c) Assert.Equal(0, c.SelectedIndex))
+            Assert.Equal(-1, p.cbRadlastkategorie.SelectedIndex)
             Assert.False(p.nupDeckennutzlast.IsValueSet)
             Assert.False(p.dtpRaumzuordnung.Checked)
             Assert.Equal("", p.txtRaumzuordnung.Text)
