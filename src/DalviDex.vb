@@ -479,7 +479,7 @@ Public Class DalviDex
     End Function
 
 
-    Private Sub nupNutzwertFaktor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles nupNutzwertfaktor.ValueChanged
+    Private Sub nupNutzwertfaktor_ValueChanged(sender As Object, e As EventArgs) Handles nupNutzwertfaktor.ValueChanged
         Try
             UpdateAreaLabels()
         Catch ex As Exception
@@ -487,7 +487,7 @@ Public Class DalviDex
         End Try
     End Sub
 
-    Private Sub nupSicherheitsfaktor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles nupSicherheitsfaktor.ValueChanged
+    Private Sub nupSicherheitsfaktor_ValueChanged(sender As Object, e As EventArgs) Handles nupSicherheitsfaktor.ValueChanged
         Try
             UpdateAreaLabels()
         Catch ex As Exception
@@ -495,7 +495,7 @@ Public Class DalviDex
         End Try
     End Sub
 
-    Private Sub nupSicherheitsfaktorKorr_SelectedIndexChanged(sender As Object, e As EventArgs) Handles nupSicherheitskorrekturfaktor.ValueChanged
+    Private Sub nupSicherheitskorrekturfaktor_ValueChanged(sender As Object, e As EventArgs) Handles nupSicherheitskorrekturfaktor.ValueChanged
         Try
             UpdateAreaLabels()
         Catch ex As Exception
