@@ -400,7 +400,6 @@ Public Class DalviDex
 
             ' Single quotes are doubled so the category fits inside the SQL string literal.
             Dim dt As DataTable = m_ds.RunQuery("Select  distinct [key] As value,value As displayname from talnetro.raumlookup where Kategorie = '" & ctrlValachar.First.Replace("'", "''") & "'  order by displayname")
-            Dim distinctValues As IEnumerable(Of Object) = dt.AsEnumerable().Select(Function(row) row("distinctwert")).Distinct()
             cmb.DataSource = dt
         Next
     End Sub
@@ -410,8 +409,6 @@ Public Class DalviDex
 
     Private Sub cmdZuwLoe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZuwLoe.Click
         Try
-
-            Dim rkvIdPlain As String = m_rkvid.Replace("'", "")
 
             ' The delete receives the quoted ID list; RefreshData runs whether or not the user
             ' confirmed.
@@ -517,7 +514,7 @@ Public Class DalviDex
             If MessageBox.Show("Wollen Sie alle Statistischen Kennzahlen an SAP übermitteln lassen?", "Statistische Kennzahlen senden", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 'Event  auslösen
                 PMClient.CreateEventAbortExsisting(m_ds, "Dataimport", "API_OutgoingStatisticalpostingroomarea",
-                                                   "DalviDex", Nothing, CInt("0"))
+                                                   "DalviDex", Nothing, 0)
                 MessageBox.Show("Der Versand wurde eingeleitet. Bis zur Ankunft können einige Minuten vergehen.", "Statistische Kennzahlen senden", MessageBoxButtons.OK)
             End If
         Catch ex As Exception

@@ -170,9 +170,6 @@ Public Class TalnetroZusatzDataProvider
         Try
 
 
-            Dim lastTransactionNr = New With {.name = ""}
-            Dim oldExtVersion As Tuple(Of String, String) = New Tuple(Of String, String)("", "")
-
             Dim rkvid As String
             Dim Props As Dictionary(Of String, PropertyValue)
             Dim prop As PropertyValue
