@@ -72,7 +72,6 @@ Public Class DalviDex
 
             'Rechte prüfen
             CheckRights()
-            CheckRights()
 
             FillCombos()
 
