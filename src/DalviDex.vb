@@ -105,7 +105,7 @@ Public Class DalviDex
             lblNoDataSource.Visible = False
             lblNotSelected.Visible = True
 
-            editControls.ForEach(Sub(cmb As Control) cmb.Enabled = False)
+            editControls.ForEach(Sub(ctrl As Control) ctrl.Enabled = False)
 
             panFL.Visible = False
 
@@ -117,7 +117,7 @@ Public Class DalviDex
             'Keine Datenquelle vorhanden
             lblNoDataSource.Visible = True
             lblNotSelected.Visible = False
-            editControls.ForEach(Sub(cmb As Control) cmb.Enabled = False)
+            editControls.ForEach(Sub(ctrl As Control) ctrl.Enabled = False)
             panFL.Visible = False
 
             Return False
@@ -142,7 +142,7 @@ Public Class DalviDex
         Dim secpolicyStatKennzahlen As LROOESecurityPolicy = LROOESecurityProvider.GetInheritedSecPolicy(ProvidedNameStatKennzahlen)
         ' The export button is shown only with write rights on the StatKennzahlen policy.
         btnTriggerStatKennExport.Visible = secpolicyStatKennzahlen.AllowWrite
-        editControls.ForEach(Sub(cmb As Control) cmb.Enabled = AllowWrite)
+        editControls.ForEach(Sub(ctrl As Control) ctrl.Enabled = AllowWrite)
     End Sub
 
     Private Sub InitializeControlState()
@@ -395,10 +395,10 @@ Public Class DalviDex
         For Each cmb As ComboBox In editControls.Where(Function(ctrl As Control) TypeOf (ctrl) Is ComboBox)
             ' Only the first Tag segment is used, both as the lookup category and as the column
             ' name.
-            Dim ctrlValachar As String() = cmb.Tag.ToString.Split(";"c)
+            Dim tagParts As String() = cmb.Tag.ToString.Split(";"c)
 
             ' Single quotes are doubled so the category fits inside the SQL string literal.
-            Dim dt As DataTable = m_ds.RunQuery("Select  distinct [key] As value,value As displayname from talnetro.raumlookup where Kategorie = '" & ctrlValachar.First.Replace("'", "''") & "'  order by displayname")
+            Dim dt As DataTable = m_ds.RunQuery("Select  distinct [key] As value,value As displayname from talnetro.raumlookup where Kategorie = '" & tagParts.First.Replace("'", "''") & "'  order by displayname")
             cmb.DataSource = dt
         Next
     End Sub
@@ -469,9 +469,9 @@ Public Class DalviDex
         End Try
     End Sub
 
-    Private Shared Function GetColFromControl(cmb As Control) As String
+    Private Shared Function GetColFromControl(ctrl As Control) As String
         ' Every edit control needs a Tag; its first ";"-separated part is the database column.
-        Return cmb.Tag.ToString().Split(";"c).First()
+        Return ctrl.Tag.ToString().Split(";"c).First()
     End Function
 
 
