@@ -12,13 +12,13 @@ Public Class DBLayer
     End Function
 
     ''' <summary>Insert writes rkv_id, zone and the columns; Update writes zone and the columns of the row with that rkv_id.</summary>
-    Public Shared Sub InsertUpdateRaumdaten(ds As ISHDataSource, row As DataRow, tableName As String, columns As IEnumerable(Of String), mode As InsertUpateManager.Mode)
+    Public Shared Sub InsertUpdateRaumdaten(ds As ISHDataSource, row As DataRow, tableName As String, columns As IEnumerable(Of String), mode As InsertUpdateManager.Mode)
         Dim cols As List(Of String) = columns.ToList()
         Dim values As New Dictionary(Of String, Object) From {{"@rkv_id", row("rkv_id")}, {"@zone", row("zone")}}
         cols.ForEach(Sub(col) values("@" & col) = row(col))
 
         Dim sql As String
-        If mode = InsertUpateManager.Mode.Insert Then
+        If mode = InsertUpdateManager.Mode.Insert Then
             sql = String.Format("insert into {0} (rkv_id, zone, {1}) values (@rkv_id, @zone, {2})", tableName,
                                 String.Join(", ", cols), String.Join(", ", cols.Select(Function(col) "@" & col)))
         Else

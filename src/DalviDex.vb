@@ -455,7 +455,7 @@ Public Class DalviDex
                 row("zone") = lbZoneVal.Text
                 ' This is an insert when the room has no row in the table yet, otherwise an
                 ' update.
-                Dim mode As InsertUpateManager.Mode = If(table.Rows.Count = 0, InsertUpateManager.Mode.Insert, InsertUpateManager.Mode.Update)
+                Dim mode As InsertUpdateManager.Mode = If(table.Rows.Count = 0, InsertUpdateManager.Mode.Insert, InsertUpdateManager.Mode.Update)
                 DBLayer.InsertUpdateRaumdaten(m_ds, row, TableName, editControls.Select(New Func(Of Control, String)(AddressOf GetColFromControl)), mode)
             Next
 

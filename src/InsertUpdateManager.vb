@@ -1,4 +1,4 @@
-Public Class InsertUpateManager
+Public Class InsertUpdateManager
     Public Enum Mode
         Insert
         Update
