@@ -198,12 +198,8 @@ Public Class DalviDex
             ' element.
             If Elements.Count = 1 Then
                 Dim RKVID As String = CType(Elements(0), ISHGBase).RKVId
-                ' Both patterns require at least 10 characters, so Substring(0, 10) cannot run
-                ' past the end.
                 If RKVID Like "??????-???*" OrElse _
                     RKVID Like "P?????-???*" Then
-                    Dim projID As String = RKVID.Substring(0, 10)
-
                     raumflaechen = 0
 
                     Dim ids As String = ""
