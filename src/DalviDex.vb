@@ -311,7 +311,7 @@ Public Class DalviDex
                 ' example, if two rooms both hold 1, the control shows 1; if they hold 1 and 2, it
                 ' shows the default.
                 Dim value = dt.AsEnumerable().
-                    Select(Function(row) CObj(row(GetColFromControl(editControl)))).
+                    Select(Function(row) row(GetColFromControl(editControl))).
                     Distinct().
                     Single()
                 SetControlValue(editControl, value)
